@@ -37,6 +37,13 @@ Module CORE
     Public WORD_COUNTS As Integer
     Public TRANSLATE_PASSING As Boolean
     Public ENGINE_RUNNING As Boolean
+    Public PUBLIC_VERSION_EXE As String
+    Public PUBLIC_VERSION_ONLINE As String
+    Public PUBLIC_WEBPAGE_URL As String
+    ''' <summary>
+    ''' The homepage, opened by the Website button when PUBLIC_WEBPAGE_URL is empty.
+    ''' </summary>
+    Public PUBLIC_WEBPAGE_FALLBACK As String = "https://valnetix.com"
 
     ''' <summary>
     ''' Sets runtime flags, the config paths and the language tables, then fills the default

@@ -59,9 +59,8 @@ Partial Public Class COLOR_SELECT
 
     ''' <summary>
     ''' One handler serves every swatch, and sender identifies the button that was clicked. A new
-    ''' swatch needs a Name listed in this Handles clause and a ToolTip holding its colour name.
-    ''' Without the Handles entry, clicking it does nothing. Without the ToolTip, an empty value is
-    ''' stored.
+    ''' swatch needs a Name listed in this Handles clause and a Content holding its colour as
+    ''' "#" and six hex digits. Without the Handles entry, clicking it does nothing.
     ''' </summary>
     Private Sub C230_Click(sender As Object, e As RoutedEventArgs) Handles _
         C1.Click, C2.Click, C3.Click, C4.Click, C5.Click, C6.Click, C7.Click, C8.Click, C9.Click, C10.Click,
@@ -114,9 +113,9 @@ Partial Public Class COLOR_SELECT
         C471.Click, C472.Click, C473.Click, C474.Click, C475.Click, C476.Click, C477.Click, C478.Click, C479.Click, C480.Click,
         C481.Click, C482.Click, C483.Click, C484.Click, C485.Click, C486.Click, C487.Click, C488.Click
         ' The value is read late-bound from sender, which is typed Object, so the property is
-        ' resolved at run time. The swatch's ToolTip is the colour name itself, taken as it stands
-        ' with no lookup or check. Editing a ToolTip therefore changes the stored selection.
-        PUBLIC_SELECT_COLOR = sender.ToolTip
+        ' resolved at run time. The swatch's Content is its colour, stored without the "#" as the
+        ' six hex digits that the openers expect, with no lookup or check.
+        PUBLIC_SELECT_COLOR = Replace(sender.Content, "#", "")
         ' The selection is written before Close, so it is already in place when the window closes
         ' and the opener reads it.
         Me.Close()
