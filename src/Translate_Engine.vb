@@ -6,6 +6,26 @@ Imports System.Text.Json
 Module Translate_Engine
 
     ''' <summary>
+    ''' The services' addresses, kept here so that they can be pointed elsewhere.
+    ''' </summary>
+    Public DEEPL_API_URL As String = "https://api-free.deepl.com/v2/translate"
+    Public GOOGLE_WEB_URL As String = "https://translate.googleapis.com/translate_a/single"
+
+    ''' <summary>
+    ''' Translates with the engine named in slot 16, from the language in slot 12 to the one in
+    ''' slot 13, each turned into that engine's code. A slot 16 value naming no engine gives "".
+    ''' </summary>
+    Public Async Function TRANSLATE_WITH_ENGINE(INPUT_TEXT As String) As Task(Of String)
+        If USER_CONFIG(16) = PUBLIC_API_ENGINE(1) Then
+            Return Await Translate_Google_Web(INPUT_TEXT, GET_LANGUAGE_CODE_GOOGLE(USER_CONFIG(13)), GET_LANGUAGE_CODE_GOOGLE(USER_CONFIG(12)))
+        End If
+        If USER_CONFIG(16) = PUBLIC_API_ENGINE(2) Then
+            Return Await Translate_DeepL_API(INPUT_TEXT, GET_LANGUAGE_CODE_DEEPL(USER_CONFIG(13)), GET_LANGUAGE_CODE_DEEPL(USER_CONFIG(12)), USER_CONFIG(18))
+        End If
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' ReadFromJsonAsync matches names case-insensitively, so these properties bind to DeepL's
     ''' lowercase translations, text and detected_source_language.
     ''' </summary>
@@ -80,7 +100,7 @@ Module Translate_Engine
                                                sourceLanguage As String, _
                                                apiKey As String) As Task(Of String)
         Try
-            Dim url As String = "https://api-free.deepl.com/v2/translate"
+            Dim url As String = DEEPL_API_URL
 
             Dim request As New HttpRequestMessage(HttpMethod.Post, url)
             ' The source language is left out for "AUTO" so DeepL detects it. The comparison is
@@ -126,7 +146,7 @@ Module Translate_Engine
             Dim client As New HttpClient
             ' The input is URL-encoded so characters such as & or spaces cannot break the query.
             ' dj=1 asks for named JSON fields, which GoogleGetResponse mirrors.
-            Dim response As HttpResponseMessage = Await client.GetAsync($"https://translate.googleapis.com/translate_a/single?client=gtx&sl={sourceLanguage}&tl={targetLanguage}&dt=t&dj=1&q={HttpUtility.UrlEncode(inputText)}")
+            Dim response As HttpResponseMessage = Await client.GetAsync($"{GOOGLE_WEB_URL}?client=gtx&sl={sourceLanguage}&tl={targetLanguage}&dt=t&dj=1&q={HttpUtility.UrlEncode(inputText)}")
 
             Dim translationResponse As GoogleGetResponse = Await response.Content.ReadFromJsonAsync(Of GoogleGetResponse)
             ' Google splits the input into sentences and translates each one separately, so the

@@ -87,6 +87,21 @@ Module CORE
         USER_CONFIG(17) = ""
         USER_CONFIG(18) = ""
     End Sub
+    ''' <summary>
+    ''' Reads version.txt at the homepage in one GET: its first line is the newest version, its
+    ''' second, where there is one, the page to get it from. On any failure both stay "".
+    ''' </summary>
+    Public Async Function GET_VERSION_ONLINE() As Task
+        PUBLIC_VERSION_ONLINE = ""
+        PUBLIC_WEBPAGE_URL = ""
+        Try
+            Dim CLIENT As New Net.Http.HttpClient
+            Dim LINES = Split(Replace(Await CLIENT.GetStringAsync(PUBLIC_WEBPAGE_FALLBACK & "/version.txt"), vbCr, ""), vbLf)
+            If LINES.Length > 1 Then PUBLIC_WEBPAGE_URL = Trim(LINES(1))
+            PUBLIC_VERSION_ONLINE = Trim(LINES(0))
+        Catch EX As Exception
+        End Try
+    End Function
     Public Sub READ_CONFIG()
         Try
             ' With no file yet, the defaults from INIT_STAGE stay in place. If reading fails,
