@@ -642,6 +642,8 @@ Public Class SETUP
     Private Sub SOURCE_RESET_Click(sender As Object, e As RoutedEventArgs) Handles SOURCE_RESET.Click
         TRANSLATE_SOURCE_GOOGLE.SelectedIndex = 0
         TRANSLATE_SOURCE_DEEPL.SelectedIndex = 0
+        If USER_CONFIG(16) = PUBLIC_API_ENGINE(1) Then USER_CONFIG(12) = TRANSLATE_SOURCE_GOOGLE.SelectedItem
+        If USER_CONFIG(16) = PUBLIC_API_ENGINE(2) Then USER_CONFIG(12) = TRANSLATE_SOURCE_DEEPL.SelectedItem
 
         WRITE_CONFIG()
         READ_CONFIG()
