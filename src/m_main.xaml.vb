@@ -310,6 +310,8 @@ Public Class SETUP
 
     Private Sub FONT_LIST_SelectionChanged(sender As Object, e As SelectionChangedEventArgs) Handles FONT_LIST.SelectionChanged
         ' Not guarded by FIRST_RUN, so the selection made by GET_ALL_FONTS also saves slot 8.
+        ' Clearing the list in FONT_RESET_Click raises this with no item selected.
+        If sender.SelectedItem Is Nothing Then Return
         Dim TMP As String = sender.SelectedItem
         Dim TMP_FONT As New FontFamily(TMP)
         USER_CONFIG(8) = TMP_FONT.Source
@@ -321,10 +323,11 @@ Public Class SETUP
     End Sub
 
     Private Sub FONT_RESET_Click(sender As Object, e As RoutedEventArgs) Handles FONT_RESET.Click
-        ' Slot 8 reaches the config only through FONT_LIST_SelectionChanged, which runs when the
-        ' selected index changes.
+        ' The list is emptied first, so it is filled anew as in GET_ALL_FONTS and C matches the
+        ' ComboBox index. Slot 8 is saved here too, so the reset holds when no entry matches.
         USER_CONFIG(8) = "Segoe UI"
 
+        FONT_LIST.Items.Clear()
         Dim C As Int64 = 0
         For Each FONT_ITEM In Fonts.SystemFontFamilies
             Dim A_COMPLETE As New FontFamily(FONT_ITEM.Source)
@@ -334,6 +337,8 @@ Public Class SETUP
             End If
             C += 1
         Next
+        WRITE_CONFIG()
+        READ_CONFIG()
 
         UPDATE_MAIN_GUI()
     End Sub
@@ -614,7 +619,12 @@ Public Class SETUP
         ' Saved on every keystroke.
         USER_CONFIG(17) = API_GOOGLE.Text
 
-        Clipboard.Clear()
+        ' Clipboard.Clear throws while another process holds the clipboard; the key is still saved.
+        Try
+            Clipboard.Clear()
+        Catch ex As Exception
+
+        End Try
         WRITE_CONFIG()
         READ_CONFIG()
     End Sub
@@ -622,7 +632,11 @@ Public Class SETUP
     Private Sub API_DEEPL_TextChanged(sender As Object, e As TextChangedEventArgs) Handles API_DEEPL.TextChanged
         USER_CONFIG(18) = API_DEEPL.Text
 
-        Clipboard.Clear()
+        Try
+            Clipboard.Clear()
+        Catch ex As Exception
+
+        End Try
         WRITE_CONFIG()
         READ_CONFIG()
 
