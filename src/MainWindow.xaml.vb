@@ -91,7 +91,12 @@ Public Class MainWindow
         If USER_CONFIG(14) = "true" Then
             ' The translation becomes the history, so it is not translated in turn.
             CLIPBOARD_CTRLC_HISTORY = TRANSLATE_TEXT
-            Clipboard.SetText(TRANSLATE_TEXT)
+            ' While another process holds the clipboard this throws, and nothing is pasted.
+            Try
+                Clipboard.SetText(TRANSLATE_TEXT)
+            Catch EX As Exception
+                Return
+            End Try
             keybd_event(&H11, 0, 0, IntPtr.Zero)
             keybd_event(&H56, 0, 0, IntPtr.Zero)
             keybd_event(&H56, 0, 2, IntPtr.Zero)
