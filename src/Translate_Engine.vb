@@ -121,14 +121,16 @@ Module Translate_Engine
             ' DeepL expects the key in this header as "DeepL-Auth-Key " followed by the key.
             request.Headers.Add("Authorization", $"DeepL-Auth-Key {apiKey}")
 
-            Dim client As New HttpClient
-            Dim response As HttpResponseMessage = Await client.SendAsync(request)
-            response.EnsureSuccessStatusCode()
+            Using client As New HttpClient
+                Using response As HttpResponseMessage = Await client.SendAsync(request)
+                    response.EnsureSuccessStatusCode()
 
-            Dim translationResponse As DeepLResponse = Await response.Content.ReadFromJsonAsync(Of DeepLResponse)
-            ' Only one text is sent, so only the first entry is read. An empty list makes First
-            ' throw, and that message is returned.
-            Return translationResponse.Translations.First.Text
+                    Dim translationResponse As DeepLResponse = Await response.Content.ReadFromJsonAsync(Of DeepLResponse)
+                    ' Only one text is sent, so only the first entry is read. An empty list makes
+                    ' First throw, and that message is returned.
+                    Return translationResponse.Translations.First.Text
+                End Using
+            End Using
         Catch ex As Exception
             ' Failures come back as ordinary strings, so callers cannot tell an error message from
             ' a translation.
@@ -143,16 +145,18 @@ Module Translate_Engine
                                               sourceLanguage As String) As Task(Of String)
         Try
 
-            Dim client As New HttpClient
-            ' The input is URL-encoded so characters such as & or spaces cannot break the query.
-            ' dj=1 asks for named JSON fields, which GoogleGetResponse mirrors.
-            Dim response As HttpResponseMessage = Await client.GetAsync($"{GOOGLE_WEB_URL}?client=gtx&sl={sourceLanguage}&tl={targetLanguage}&dt=t&dj=1&q={HttpUtility.UrlEncode(inputText)}")
+            Using client As New HttpClient
+                ' The input is URL-encoded so characters such as & or spaces cannot break the query.
+                ' dj=1 asks for named JSON fields, which GoogleGetResponse mirrors.
+                Using response As HttpResponseMessage = Await client.GetAsync($"{GOOGLE_WEB_URL}?client=gtx&sl={sourceLanguage}&tl={targetLanguage}&dt=t&dj=1&q={HttpUtility.UrlEncode(inputText)}")
 
-            Dim translationResponse As GoogleGetResponse = Await response.Content.ReadFromJsonAsync(Of GoogleGetResponse)
-            ' Google splits the input into sentences and translates each one separately, so the
-            ' pieces are joined back without separators. A missing sentences list throws here and
-            ' comes back as the message.
-            Return String.Concat(translationResponse.sentences.Select(Function(a) a.trans))
+                    Dim translationResponse As GoogleGetResponse = Await response.Content.ReadFromJsonAsync(Of GoogleGetResponse)
+                    ' Google splits the input into sentences and translates each one separately, so
+                    ' the pieces are joined back without separators. A missing sentences list
+                    ' throws here and comes back as the message.
+                    Return String.Concat(translationResponse.sentences.Select(Function(a) a.trans))
+                End Using
+            End Using
         Catch ex As Exception
             Return ex.Message
         End Try
