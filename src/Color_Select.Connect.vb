@@ -1,7 +1,3 @@
-Imports System.Windows.Controls.Primitives
-Imports System.Windows.Interop
-
-
 Partial Public Class COLOR_SELECT
     Inherits System.Windows.Window
 
@@ -11,7 +7,6 @@ Partial Public Class COLOR_SELECT
     ''' clauses attach to it.
     ''' </summary>
     Sub Connect(connectionId As Integer, target As Object) Implements System.Windows.Markup.IComponentConnector.Connect
-        Dim FIELD = GetType(COLOR_SELECT).GetProperty(target.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        FIELD.SetValue(Me, target)
+        GetType(COLOR_SELECT).GetProperty(target.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(Me, target)
     End Sub
 End Class

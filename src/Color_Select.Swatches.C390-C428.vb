@@ -51,7 +51,7 @@ Partial Public Class COLOR_SELECT
     Friend WithEvents C426 As Button
     Friend WithEvents C427 As Button
     ''' <summary>
-    ''' The run ends at C428, so this window declares 39 buttons in all.
+    ''' The run ends at C428, so this file declares 39 buttons in all.
     ''' </summary>
     Friend WithEvents C428 As Button
 

@@ -62,7 +62,7 @@ Partial Public Class COLOR_SELECT
     ''' swatch needs a Name listed in this Handles clause and a Content holding its colour as
     ''' "#" and six hex digits. Without the Handles entry, clicking it does nothing.
     ''' </summary>
-    Private Sub C230_Click(sender As Object, e As RoutedEventArgs) Handles _
+    Private Sub SWATCH_Click(sender As Object, e As RoutedEventArgs) Handles _
         C1.Click, C2.Click, C3.Click, C4.Click, C5.Click, C6.Click, C7.Click, C8.Click, C9.Click, C10.Click,
         C11.Click, C12.Click, C13.Click, C14.Click, C15.Click, C16.Click, C17.Click, C18.Click, C19.Click, C20.Click,
         C21.Click, C22.Click, C23.Click, C24.Click, C25.Click, C26.Click, C27.Click, C28.Click, C29.Click, C30.Click,
