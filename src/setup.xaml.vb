@@ -37,7 +37,7 @@ Public Class SETUP
     ''' Also wired to the two dark swatches, so clicking a dark colour selects the dark theme as
     ''' well.
     ''' </summary>
-    Private Sub SET_DARK_THEME_Click_1(sender As Object, e As RoutedEventArgs) Handles SET_DARK_THEME.Click, COLOR_PREVIEW_A.Click, COLOR_PREVIEW_B.Click
+    Private Sub SET_DARK_THEME_Click(sender As Object, e As RoutedEventArgs) Handles SET_DARK_THEME.Click, COLOR_PREVIEW_A.Click, COLOR_PREVIEW_B.Click
 
         USER_CONFIG(0) = "dark"
 
@@ -75,8 +75,8 @@ Public Class SETUP
         USER_CONFIG(0) = "dark"
         ' Cleared first so that an empty value after the modal dialog means no colour was chosen.
         PUBLIC_SELECT_COLOR = ""
-        Dim TMP_COLOR As New COLOR_SELECT
-        TMP_COLOR.ShowDialog()
+        Dim PALETTE As New COLOR_SELECT
+        PALETTE.ShowDialog()
 
         If PUBLIC_SELECT_COLOR <> "" Then
             USER_CONFIG(3) = PUBLIC_SELECT_COLOR
@@ -95,8 +95,8 @@ Public Class SETUP
     Private Sub COLOR_PREVIEW_B_Click(sender As Object, e As RoutedEventArgs) Handles COLOR_PREVIEW_B.Click
         USER_CONFIG(0) = "dark"
         PUBLIC_SELECT_COLOR = ""
-        Dim TMP_COLOR As New COLOR_SELECT
-        TMP_COLOR.ShowDialog()
+        Dim PALETTE As New COLOR_SELECT
+        PALETTE.ShowDialog()
 
         If PUBLIC_SELECT_COLOR <> "" Then
             USER_CONFIG(4) = PUBLIC_SELECT_COLOR
@@ -112,8 +112,8 @@ Public Class SETUP
     Private Sub COLOR_PREVIEW_C_Click(sender As Object, e As RoutedEventArgs) Handles COLOR_PREVIEW_C.Click
         USER_CONFIG(0) = "light"
         PUBLIC_SELECT_COLOR = ""
-        Dim TMP_COLOR As New COLOR_SELECT
-        TMP_COLOR.ShowDialog()
+        Dim PALETTE As New COLOR_SELECT
+        PALETTE.ShowDialog()
 
         If PUBLIC_SELECT_COLOR <> "" Then
             USER_CONFIG(5) = PUBLIC_SELECT_COLOR
@@ -129,8 +129,8 @@ Public Class SETUP
     Private Sub COLOR_PREVIEW_D_Click(sender As Object, e As RoutedEventArgs) Handles COLOR_PREVIEW_D.Click
         USER_CONFIG(0) = "light"
         PUBLIC_SELECT_COLOR = ""
-        Dim TMP_COLOR As New COLOR_SELECT
-        TMP_COLOR.ShowDialog()
+        Dim PALETTE As New COLOR_SELECT
+        PALETTE.ShowDialog()
 
         If PUBLIC_SELECT_COLOR <> "" Then
             USER_CONFIG(6) = PUBLIC_SELECT_COLOR
@@ -312,9 +312,7 @@ Public Class SETUP
         ' Not guarded by FIRST_RUN, so the selection made by GET_ALL_FONTS also saves slot 8.
         ' Clearing the list in FONT_RESET_Click raises this with no item selected.
         If sender.SelectedItem Is Nothing Then Return
-        Dim TMP As String = sender.SelectedItem
-        Dim TMP_FONT As New FontFamily(TMP)
-        USER_CONFIG(8) = TMP_FONT.Source
+        USER_CONFIG(8) = sender.SelectedItem
 
         WRITE_CONFIG()
         READ_CONFIG()
@@ -330,7 +328,6 @@ Public Class SETUP
         FONT_LIST.Items.Clear()
         Dim C As Int64 = 0
         For Each FONT_ITEM In Fonts.SystemFontFamilies
-            Dim A_COMPLETE As New FontFamily(FONT_ITEM.Source)
             FONT_LIST.Items.Add(FONT_ITEM.Source)
             If FONT_ITEM.Source = USER_CONFIG(8) Then
                 FONT_LIST.SelectedIndex = C
@@ -348,7 +345,6 @@ Public Class SETUP
         Dim C As Int64 = 0
         For Each FONT_ITEM In Fonts.SystemFontFamilies
 
-            Dim A_COMPLETE As New FontFamily(FONT_ITEM.Source)
             FONT_LIST.Items.Add(FONT_ITEM.Source)
             If FONT_ITEM.Source = USER_CONFIG(8) Then
                 FONT_LIST.SelectedIndex = C
@@ -534,11 +530,7 @@ Public Class SETUP
 
     Private Sub TRANSLATE_ENGINE_SelectionChanged(sender As Object, e As SelectionChangedEventArgs) Handles TRANSLATE_ENGINE.SelectionChanged
         If FIRST_RUN = False Then
-            Dim TMP As String = sender.SelectedItem
-            ' A FontFamily's Source returns the name it was built from, so slot 16 gets the
-            ' selected engine text.
-            Dim TMP_FONT As New FontFamily(TMP)
-            USER_CONFIG(16) = TMP_FONT.Source
+            USER_CONFIG(16) = sender.SelectedItem
 
             ' Slot 16 must already be set, because SWITCH_DROP_DOWN_TRANSLATE and DEFAULT_SELECT
             ' both read it.
