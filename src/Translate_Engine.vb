@@ -100,9 +100,7 @@ Module Translate_Engine
                                                sourceLanguage As String, _
                                                apiKey As String) As Task(Of String)
         Try
-            Dim url As String = DEEPL_API_URL
-
-            Dim request As New HttpRequestMessage(HttpMethod.Post, url)
+            Dim request As New HttpRequestMessage(HttpMethod.Post, DEEPL_API_URL)
             ' The source language is left out for "AUTO" so DeepL detects it. The comparison is
             ' case-sensitive, so any other spelling is sent as a code.
             If sourceLanguage <> "AUTO" Then

@@ -133,9 +133,9 @@ Module CORE
             For i = 0 To 100
                 MY_CONFIG_TEXT = MY_CONFIG_TEXT + USER_CONFIG(i) + ";"
             Next
-            Dim WRITE_UTF8 As New UTF8Encoding(True)
-            ' False overwrites the whole file on each save instead of appending.
-            Dim MY_WRITER As New StreamWriter(PUBLIC_CONFIG_FILE, False, WRITE_UTF8)
+            ' False overwrites the whole file on each save instead of appending; the encoding writes
+            ' UTF-8 with a byte order mark.
+            Dim MY_WRITER As New StreamWriter(PUBLIC_CONFIG_FILE, False, New UTF8Encoding(True))
             MY_WRITER.Write(MY_CONFIG_TEXT)
             MY_WRITER.Close()
         Catch EX As Exception
