@@ -179,11 +179,11 @@ Module CORE
         Return ""
     End Function
     ''' <summary>
-    ''' Shows A, a blank line, then B in a critical message box, with " - VALNETIX" appended to the
-    ''' title.
+    ''' Shows the message, a blank line, then the detail in a critical message box, with
+    ''' " - VALNETIX" appended to the title.
     ''' </summary>
-    Public Sub MSG_ERROR(INPUT_A As String, INPUT_B As String, INPUT_TITLE As String)
-        MsgBox(INPUT_A + vbCrLf + vbCrLf + INPUT_B, MsgBoxStyle.Critical, INPUT_TITLE + " - VALNETIX")
+    Public Sub MSG_ERROR(INPUT_MESSAGE As String, INPUT_DETAIL As String, INPUT_TITLE As String)
+        MsgBox(INPUT_MESSAGE + vbCrLf + vbCrLf + INPUT_DETAIL, MsgBoxStyle.Critical, INPUT_TITLE + " - VALNETIX")
     End Sub
     ''' <summary>
     ''' Fills the tables from index 1. Each display name ends with that service's code in brackets,
